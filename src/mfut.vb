@@ -1,0 +1,2 @@
+Partial Class mfut
+End Class
