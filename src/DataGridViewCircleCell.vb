@@ -23,13 +23,13 @@ Partial Public Class DataGridViewCircleCell
 
     Private Const NumberOfDegreesInHalfCircle As Double = 180
 
-    Private Const DefaultInnerCircleRadius As Integer = 5
+    Friend Const DefaultInnerCircleRadius As Integer = 5
 
-    Private Const DefaultOuterCircleRadius As Integer = 7
+    Friend Const DefaultOuterCircleRadius As Integer = 7
 
-    Private Const DefaultNumberOfSpoke As Integer = 10
+    Friend Const DefaultNumberOfSpoke As Integer = 10
 
-    Private Const DefaultSpokeThickness As Integer = 2
+    Friend Const DefaultSpokeThickness As Integer = 2
 
     Private ReadOnly DefaultColor As Color = Color.DarkGray
 
@@ -482,7 +482,7 @@ Partial Public Class DataGridViewCircleCell
 
     End Function
 
-    Private Sub DrawLine(ByVal _objGraphics As Graphics, ByVal _objPointOne As PointF, ByVal _objPointTwo As PointF, ByVal _objColor As Color, ByVal _intLineThickness As Integer)
+    Friend Shared Sub DrawLine(ByVal _objGraphics As Graphics, ByVal _objPointOne As PointF, ByVal _objPointTwo As PointF, ByVal _objColor As Color, ByVal _intLineThickness As Integer)
         Using objPen As New Pen(New SolidBrush(_objColor), _intLineThickness)
             objPen.StartCap = LineCap.Round
             objPen.EndCap = LineCap.Round
@@ -492,7 +492,7 @@ Partial Public Class DataGridViewCircleCell
 
     End Sub
 
-    Private Function GetCoordinate(ByVal _objCircleCenter As PointF, ByVal _intRadius As Integer, ByVal _dblAngle As Double) As PointF
+    Friend Shared Function GetCoordinate(ByVal _objCircleCenter As PointF, ByVal _intRadius As Integer, ByVal _dblAngle As Double) As PointF
         ' Converts degrees to radians. Screen Y grows downward, so angles increase clockwise:
         ' centre (25,25), radius 11 and 90 degrees give (25,36).
         Dim dblAngleInRadians As Double = Math.PI * _dblAngle / NumberOfDegreesInHalfCircle
@@ -507,7 +507,7 @@ Partial Public Class DataGridViewCircleCell
         m_Angles = GetSpokesAngles(Me.NumberSpoke)
     End Sub
 
-    Private Function GetSpokesAngles(ByVal _intNumberSpoke As Integer) As Double()
+    Friend Shared Function GetSpokesAngles(ByVal _intNumberSpoke As Integer) As Double()
         Dim dblAngles(_intNumberSpoke - 1) As Double
         ' Spokes are evenly spaced, starting one step past 0: 12 spokes give 30, 60 and so on up
         ' to 360 degrees.
@@ -523,6 +523,10 @@ Partial Public Class DataGridViewCircleCell
     End Function
 
 
+
+    Private Sub GetControlCenterPoint(ByVal bounds As Rectangle)
+        m_CenterPoint = New PointF(bounds.Left + bounds.Width / 2.0F, bounds.Top + bounds.Height / 2.0F)
+    End Sub
 
     Private Sub ActiveTimer()
         If m_IsTimerActive Then
@@ -565,27 +569,27 @@ Partial Public Class DataGridViewCircleCell
     ''' MacOSX preset. WaitControl's designer sets the same values: 12 spokes, radii 5 and 11,
     ''' thickness 2.
     ''' </summary>
-    Const MacOSXInnerCircleRadius As Integer = 5
+    Friend Const MacOSXInnerCircleRadius As Integer = 5
 
-    Const MacOSXOuterCircleRadius As Integer = 11
+    Friend Const MacOSXOuterCircleRadius As Integer = 11
 
-    Const MacOSXNumberOfSpoke As Integer = 12
+    Friend Const MacOSXNumberOfSpoke As Integer = 12
 
-    Const MacOSXSpokeThickness As Integer = 2
+    Friend Const MacOSXSpokeThickness As Integer = 2
 
-    Const FireFoxInnerCircleRadius As Integer = 6
+    Friend Const FireFoxInnerCircleRadius As Integer = 6
 
-    Const FireFoxOuterCircleRadius As Integer = 7
+    Friend Const FireFoxOuterCircleRadius As Integer = 7
 
-    Const FireFoxNumberOfSpoke As Integer = 9
+    Friend Const FireFoxNumberOfSpoke As Integer = 9
 
-    Const FireFoxSpokeThickness As Integer = 4
+    Friend Const FireFoxSpokeThickness As Integer = 4
 
-    Const IE7InnerCircleRadius As Integer = 8
+    Friend Const IE7InnerCircleRadius As Integer = 8
 
-    Const IE7OuterCircleRadius As Integer = 9
+    Friend Const IE7OuterCircleRadius As Integer = 9
 
-    Const IE7NumberOfSpoke As Integer = 24
+    Friend Const IE7NumberOfSpoke As Integer = 24
 
-    Const IE7SpokeThickness As Integer = 4
+    Friend Const IE7SpokeThickness As Integer = 4
 End Class
