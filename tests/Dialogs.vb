@@ -21,7 +21,8 @@ Friend Module Dialogs
     ''' Calls a protected method, as the control's own window messages would.
     ''' </summary>
     Friend Sub Raise(ByVal target As Object, ByVal method As String, ByVal args As Object)
-        target.GetType.GetMethod(method, Hidden, Nothing, {args.GetType}, Nothing).Invoke(target, {args})
+        Dim all As Object() = If(TypeOf args Is Object(), CType(args, Object()), {args})
+        target.GetType.GetMethods(Hidden).First(Function(m) m.Name = method AndAlso m.GetParameters.Length = all.Length).Invoke(target, all)
     End Sub
 
     Private Function WhileAnswering(ByVal action As Action, ByVal formType As String, ByVal answer As Func(Of Form, String)) As String
@@ -56,7 +57,7 @@ Friend Module Dialogs
     Friend Sub ChooseFile(ByVal action As Action, ByVal path As String)
         WhileAnswering(action, "DialogForm", Function(f)
                                                  Dim dialog As Object = Field(f, "owner")
-                                                 CType(Field(dialog, "fileNameComboBox"), ComboBox).Text = path
+                                                 CType(Field(dialog, "fileNameComboBox"), System.Windows.Forms.ComboBox).Text = path
                                                  CType(Field(dialog, "openSaveButton"), Button).PerformClick()
                                                  Return Nothing
                                              End Function)

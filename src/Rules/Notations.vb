@@ -411,7 +411,7 @@ Namespace Rules
                         End If
                         For i As Integer = arr.Count - 2 To 0 Step -1
                             If _instrumentMap.ContainsToken(arr(i)) Then
-                                v.AddInstrument(arr(i))
+                                v.AddInstrument(_instrumentMap.GetSymbol(arr(i)))
                             Else
                                 Return Nothing
                             End If

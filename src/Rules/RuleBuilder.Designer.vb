@@ -1,4 +1,3 @@
-Imports garreRen.ControlLib
 Namespace Rules
 <Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
 Partial Class RuleBuilder
@@ -380,7 +379,7 @@ Partial Class RuleBuilder
     Friend WithEvents fp As garreRen.Rules.RulesFlowLayoutPanel
     Friend WithEvents btnFinish As System.Windows.Forms.Button
     Public WithEvents lblTriggerRule As System.Windows.Forms.Label
-    Friend WithEvents btnTrash As garreRen.ControlLib.TrashButton
+    Friend WithEvents btnTrash As garreRen.Rules.TrashButton
     Friend WithEvents btnRefresh As System.Windows.Forms.Button
     Friend WithEvents pnlProperty As System.Windows.Forms.Panel
     Friend WithEvents pnlParameter As garreRen.Rules.ParameterPanel
@@ -390,7 +389,7 @@ Partial Class RuleBuilder
     Friend WithEvents lblParametersEquals As System.Windows.Forms.Label
     Friend WithEvents rdSymbol As System.Windows.Forms.RadioButton
     Friend WithEvents rdNumeric As System.Windows.Forms.RadioButton
-    Friend WithEvents txtNumeric As garreRen.ControlLib.NumbersOnlyPlaceholderTextBox
+    Friend WithEvents txtNumeric As garreRen.Rules.NumbersOnlyPlaceholderTextBox
     Friend WithEvents btnPropertyAdd As System.Windows.Forms.Button
     Friend WithEvents cmbProperty As System.Windows.Forms.ComboBox
     Friend WithEvents pnlOperaror As System.Windows.Forms.Panel

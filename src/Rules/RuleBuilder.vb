@@ -1,5 +1,4 @@
 Imports garreRen.Rules
-Imports garreRen.ControlLib
 Namespace Rules
 Public Class RuleBuilder
     ''' <summary>
@@ -170,6 +169,13 @@ Public Class RuleBuilder
     End Sub
 
     Public Event FinishableStateChanged As EventHandler
+    ''' <summary>
+    ''' Raised by Finish; the host takes the rule from here.
+    ''' </summary>
+    Public Event Finished As EventHandler
+    Private Sub btnFinish_Click(sender As Object, e As EventArgs) Handles btnFinish.Click
+        RaiseEvent Finished(Me, EventArgs.Empty)
+    End Sub
     Private Sub OnFinishStateChanged()
         If _isInit Then Return
         RaiseEvent FinishableStateChanged(Me, EventArgs.Empty)
