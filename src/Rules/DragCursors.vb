@@ -3,11 +3,12 @@ Namespace Rules
 
         ''' <summary>
         ''' The cursor shown while a control is dragged: a picture of the control on backColor, at
-        ''' most 255 pixels each way, with its hot spot where the mouse went down. Its Tag is
-        ''' "Disposable", so DisposeDragCursor frees it.
+        ''' most 248 by 255 pixels, with its hot spot where the mouse went down. Its Tag is
+        ''' "Disposable", so DisposeDragCursor frees it. The width is padded to a multiple of 8,
+        ''' which Mono's cursor reader needs.
         ''' </summary>
         Public Function ControlToCursor(ByVal ctrl As Control, ByVal backColor As Color, ByVal e As MouseEventArgs) As Cursor
-            Using bmp As New Bitmap(Math.Max(1, Math.Min(ctrl.Width, 255)), Math.Max(1, Math.Min(ctrl.Height, 255)))
+            Using bmp As New Bitmap(Math.Max(8, Math.Min(((ctrl.Width + 7) \ 8) * 8, 248)), Math.Max(1, Math.Min(ctrl.Height, 255)))
                 Using g As Graphics = Graphics.FromImage(bmp)
                     g.Clear(backColor)
                 End Using
@@ -30,7 +31,7 @@ Namespace Rules
         ''' The bitmap as a .cur file: one 32-bit image, rows bottom up, then an empty AND mask.
         ''' </summary>
         Private Function CursorFile(ByVal bmp As Bitmap, ByVal hotSpot As Point) As Byte()
-            Dim maskSize As Integer = (bmp.Width + 31) \ 32 * 4 * bmp.Height
+            Dim maskSize As Integer = ((bmp.Width + 31) \ 32) * 4 * bmp.Height
             Using stream As New IO.MemoryStream, w As New IO.BinaryWriter(stream)
                 For Each value As Short In {0, 2, 1}
                     w.Write(value)

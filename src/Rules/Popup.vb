@@ -8,7 +8,10 @@ Namespace Rules
         Public Sub New(ByVal content As Control)
             MyBase.New()
             Padding = Padding.Empty
-            Items.Add(New ToolStripControlHost(content) With {.AutoSize = False, .Size = content.Size, .Margin = Padding.Empty, .Padding = Padding.Empty})
+            ' The host keeps the content's own font, and its size as the content scales.
+            Dim host As New ToolStripControlHost(content) With {.AutoSize = False, .Font = content.Font, .Size = content.Size, .Margin = Padding.Empty, .Padding = Padding.Empty}
+            AddHandler content.SizeChanged, Sub() host.Size = content.Size
+            Items.Add(host)
         End Sub
 
         Public Overloads Sub Show(ByVal control As Control)
