@@ -13,7 +13,6 @@ Public Class Wizard
 
     Private ReadOnly _pages As New List(Of WizardPage)
     Private _pageIndex As Integer = -1
-    Private _isLastPageBackable As Boolean = False
 
     Private ReadOnly pnlBar As New Panel
     Friend WithEvents btnBack As New Button
@@ -39,15 +38,7 @@ Public Class Wizard
         End Get
     End Property
 
-    Public Property IsLastPageBackable As Boolean
-        Get
-            Return _isLastPageBackable
-        End Get
-        Set(ByVal value As Boolean)
-            _isLastPageBackable = value
-            If _pageIndex >= 0 Then ShowPage(_pageIndex)
-        End Set
-    End Property
+    Public Property IsLastPageBackable As Boolean = False
 
     Protected Overrides Sub OnLoad(ByVal e As EventArgs)
         MyBase.OnLoad(e)
@@ -66,7 +57,7 @@ Public Class Wizard
         _pages(index).Dock = DockStyle.Fill
         _pages(index).BringToFront()
         Dim isLast As Boolean = index = _pages.Count - 1
-        btnBack.Enabled = index > 0 AndAlso (Not isLast OrElse _isLastPageBackable)
+        btnBack.Enabled = index > 0 AndAlso (Not isLast OrElse IsLastPageBackable)
         btnNext.Enabled = Not isLast
     End Sub
 
