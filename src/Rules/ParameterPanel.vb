@@ -8,7 +8,6 @@ Namespace Rules
 
         Private ReadOnly lblText As New Label With {.AutoSize = True, .Margin = New Padding(3, 4, 3, 0)}
         Private ReadOnly addOf As New AddOfDropdown With {.Visible = False}
-        Private _variable As RulesFlowLayoutPanel.Variable
         Private _isAutoHeight As Boolean = False
         Private _minimumHeight As Integer = 26
         Private _maximumHeight As Integer = 90
@@ -24,16 +23,9 @@ Namespace Rules
         End Sub
 
         Public Property Variable As RulesFlowLayoutPanel.Variable
-            Get
-                Return _variable
-            End Get
-            Set(ByVal value As RulesFlowLayoutPanel.Variable)
-                _variable = value
-            End Set
-        End Property
 
         Public Sub SetVariable(ByVal v As RulesFlowLayoutPanel.Variable)
-            _variable = v
+            Variable = v
             ShowText(v.Text, v.HasInstrument)
         End Sub
 
@@ -61,16 +53,16 @@ Namespace Rules
         ''' The text of the node that the Variable makes.
         ''' </summary>
         Public Overrides Function ToString() As String
-            If _variable Is Nothing Then Return ""
-            Return _variable.Text
+            If Variable Is Nothing Then Return ""
+            Return Variable.Text
         End Function
 
         Private Sub Instrument_Picked(ByVal sender As Object, ByVal e As EventArgs)
-            If addOf.cmb.SelectedIndex = -1 OrElse _variable Is Nothing Then Exit Sub
-            _variable.AddInstrument(addOf.cmb.Text)
+            If addOf.cmb.SelectedIndex = -1 OrElse Variable Is Nothing Then Exit Sub
+            Variable.AddInstrument(addOf.cmb.Text)
             ' Cleared so that the same instrument can be picked again, as in "Close of Future of Future".
             addOf.cmb.SelectedIndex = -1
-            ShowText(_variable.Text, _variable.HasInstrument)
+            ShowText(Variable.Text, Variable.HasInstrument)
         End Sub
 
         Private Sub ShowText(ByVal text As String, ByVal offerInstrument As Boolean)
