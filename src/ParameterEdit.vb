@@ -49,8 +49,8 @@ Public Class ParameterEdit
 
     Private Sub ResetPropertyPanel()
         cmbProperty.SelectedIndex = -1
-        rdSymbol.Checked = True
         pnlParameter.Variable = New Rules.RulesFlowLayoutPanel.Variable(Nothing, _notations)
+        rdSymbol.Checked = True
         pnlParameter.Clear()
     End Sub
 

@@ -92,6 +92,17 @@ Public Class ExpressionBuilderTests
     End Sub
 
     <Test>
+    Public Sub TheCueOnANumberShowsItsNumber()
+        Symbol("Close")
+        Operator_("Multiply")
+        b.rdNumeric.Checked = True
+        b.txtNumeric.Text = "0.25"
+        b.btnPropertyAdd.PerformClick()
+        Raise(ButtonOf("0.25"), "OnHitBoxClicked", New Object() {})
+        Assert.AreEqual("0.25", CType(Field(b.fp, "_parameterEdit"), ParameterEdit).pnlParameter.ToString)
+    End Sub
+
+    <Test>
     Public Sub TheTrashDeletesADraggedNodeWithItsOperator()
         BuildThreeTerms()
         Raise(b.btnTrash, "OnDragDrop", New DragEventArgs(New DataObject(ButtonOf("Open")), 0, 0, 0, DragDropEffects.Move, DragDropEffects.Move))

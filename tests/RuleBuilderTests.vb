@@ -118,6 +118,22 @@ Public Class RuleBuilderTests
     End Sub
 
     <Test>
+    Public Sub BracketsThatDoNotWrapTheWholeRunStay()
+        OpenBracket()
+        OpenBracket()
+        Symbol("Trade Price", "ATM Weekly Call Option")
+        Operator_("Minus")
+        Symbol("Average Price")
+        CloseBracket()
+        Operator_("Multiply")
+        Number("2.5")
+        CloseBracket()
+        Operator_("Greater than")
+        Number("10")
+        StringAssert.Contains("( AtmWeeklyCallOption.TradePrice - AveragePrice ) * 2.5", Interpreted())
+    End Sub
+
+    <Test>
     Public Sub ParseRebuildsTheRuleAndShowNodesCopiesTheNodeList()
         BuildThreeConditions()
         Dim text As String = Interpreted()

@@ -105,8 +105,8 @@ Public Class ExpressionBuilder
     Private Sub HidePropertyPanel()
         pnlProperty.Visible = False
         cmbProperty.SelectedIndex = -1
-        rdSymbol.Checked = True
         pnlParameter.Variable = New RulesFlowLayoutPanel.Variable(btnPropertyAdd, fp.MyNotations)
+        rdSymbol.Checked = True
         pnlParameter.Clear()
         pnlOperaror.Visible = True
         rdOperator.Checked = True

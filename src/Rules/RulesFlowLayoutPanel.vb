@@ -394,6 +394,14 @@ Public Class RulesFlowLayoutPanel
     Private Sub DeleteInoperatives(ByVal sn As RulesFlowLayoutPanel.SuperNode)
         If sn.Nodes.Count < 2 Then Exit Sub
         If (sn.Nodes(0).IsOpenBracket AndAlso sn.Nodes(sn.Nodes.Count - 1).IsCloseBracket) Then
+            ' The pair is dropped only when the first "(" closes at the last node.
+            Dim depth As Integer = 0
+            For c As Integer = 0 To sn.Nodes.Count - 1
+                If sn.Nodes(c).IsOpenBracket Then depth += 1
+                If sn.Nodes(c).IsCloseBracket Then depth -= 1
+                If depth = 0 AndAlso c < sn.Nodes.Count - 1 Then Exit Sub
+            Next
+            If depth <> 0 Then Exit Sub
             Dim nde1 As RulesFlowLayoutPanel.Node = sn.Nodes(0)
             Dim nde2 As RulesFlowLayoutPanel.Node = sn.Nodes(sn.Nodes.Count - 1)
             Me._nodes.Remove(nde1)
