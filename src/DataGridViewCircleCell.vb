@@ -318,9 +318,14 @@ Partial Public Class DataGridViewCircleCell
 
     Private Sub TimerTick(ByVal state As Object)
         ' Runs on a thread-pool thread. Steps the highlight one spoke and wraps around: with 12
-        ' spokes, 11 becomes 0.
+        ' spokes, 11 becomes 0. The grid is invalidated on its own thread.
         m_ProgressValue = Interlocked.Increment(m_ProgressValue) Mod m_NumberOfSpoke
-        Invalidate()
+        Dim grid As DataGridView = Me.DataGridView
+        If grid IsNot Nothing AndAlso grid.InvokeRequired Then
+            grid.BeginInvoke(New MethodInvoker(AddressOf Invalidate))
+        Else
+            Invalidate()
+        End If
     End Sub
 
     Private Sub aTimer_Tick(ByVal sender As Object, ByVal e As EventArgs)
@@ -354,6 +359,7 @@ Partial Public Class DataGridViewCircleCell
             Dim objBackgroundBrush As New SolidBrush(foreColor)
             graphics.SmoothingMode = SmoothingMode.HighQuality
             graphics.FillRectangle(objBackgroundBrush, clipBounds)
+            objBackgroundBrush.Dispose()
             ' Let's draw spokes which are inside the clipBounds
             ' sets the relative position of the spoke
 
@@ -483,7 +489,7 @@ Partial Public Class DataGridViewCircleCell
     End Function
 
     Friend Shared Sub DrawLine(ByVal _objGraphics As Graphics, ByVal _objPointOne As PointF, ByVal _objPointTwo As PointF, ByVal _objColor As Color, ByVal _intLineThickness As Integer)
-        Using objPen As New Pen(New SolidBrush(_objColor), _intLineThickness)
+        Using objPen As New Pen(_objColor, _intLineThickness)
             objPen.StartCap = LineCap.Round
             objPen.EndCap = LineCap.Round
 

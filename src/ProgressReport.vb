@@ -164,9 +164,9 @@ Public Class ProgressReport
     Private Sub Report()
 
         If _worker Is Nothing Then Exit Sub
-        ' The object itself is sent, not a copy. The handler reads the fields as they are when it
-        ' runs, which can be after later Set calls.
-        _worker.ReportProgress(_value, Me)
+        ' A copy is sent, so the handler reads the fields as they were at this call, even when it
+        ' runs after later Set calls on the worker's thread.
+        _worker.ReportProgress(_value, Me.MemberwiseClone())
     End Sub
 
     Private Sub worker_ProgressChanged(ByVal sender As Object, ByVal e As System.ComponentModel.ProgressChangedEventArgs)

@@ -93,11 +93,16 @@ Public Class ControlsTests
         cell.Value = "Done"
         Assert.AreEqual(DataGridViewCircleCell.StateEnum.Success, cell.Value, "a value that is no StateEnum is refused")
         Assert.AreEqual(DataGridViewCircleCell.StateEnum.None, grid.Rows(0).Cells(0).Value)
+        Dim threads As New List(Of Integer)
+        AddHandler grid.Invalidated, Sub() threads.Add(Threading.Thread.CurrentThread.ManagedThreadId)
         cell.Value = DataGridViewCircleCell.StateEnum.Active
         Dim before As Bitmap = Snapshot(grid)
         Assert.Greater(Count(before, Green), 0)
         Wait(250)
         Assert.IsFalse(Same(before, Snapshot(grid)), "it turns")
+        Assert.IsTrue(threads.Count > 1 AndAlso threads.All(Function(t) t = Threading.Thread.CurrentThread.ManagedThreadId), "the grid is redrawn on its own thread")
+        host.Dispose()
+        Wait(250)
     End Sub
 
     <Test>
@@ -145,6 +150,22 @@ Public Class ControlsTests
         shows("Disk full", 21)
         report.SetComplete()
         shows("Completed", 50)
+
+        ' From the worker's thread, each step is shown as it was when reported.
+        Dim worker As New ComponentModel.BackgroundWorker
+        Dim steps As New List(Of String)
+        report = New ProgressReport(worker, lbl, bar)
+        AddHandler worker.ProgressChanged, Sub() steps.Add(lbl.Text & " " & bar.Value & "/" & bar.Maximum)
+        Dim reported As New Threading.ManualResetEvent(False)
+        AddHandler worker.DoWork, Sub()
+                                      report.SetBusy("Reading", 40)
+                                      report.SetInit("Writing", 10)
+                                      reported.Set()
+                                  End Sub
+        worker.RunWorkerAsync()
+        reported.WaitOne()
+        Wait(200)
+        Assert.AreEqual({"Reading 40/100", "Writing 40/100"}, steps)
     End Sub
 
     <Test>
