@@ -130,7 +130,7 @@ Public Class frmPortfolioEntry
                 ElseIf (st.Weightage + diff > 100) Then
                     Dim x As Single = 100 - st.Weightage
                     st.Weightage = 100
-                    diff += x                          'note diff is positive here
+                    diff -= x                          'note diff is positive here
                 Else
                     st.Weightage = st.Weightage + diff
                     diff = 0
@@ -221,7 +221,11 @@ Public Class frmPortfolioEntry
             shareToAmountFactor = 1 / mic.TempShares
         End If
 
-        totalAmount *= shareToAmountFactor
+        ' The share weightages are taken against the value of the whole shares, so they sum to 100.
+        totalAmount = 0
+        For Each st As Stock In _constituents.Values
+            totalAmount += CInt(st.TempShares * shareToAmountFactor) * st.Price
+        Next
 
         For Each st As Stock In _constituents.Values
             st.TempShares *= shareToAmountFactor
@@ -289,8 +293,9 @@ Public Class frmPortfolioEntry
         Dim st As Stock = _allStocks(mStockSymbol)
 
         ' The weight is set before the row exists. The stock is then added to _constituents so the
-        ' rebalance treats it as the changed stock.
-        SetNewWeightage(st)           'set the new weightage for stock here
+        ' rebalance treats it as the changed stock. With no stock to take a point from, it starts
+        ' at 0 rather than at a weight left from an earlier add.
+        If Not SetNewWeightage(st) Then st.Weightage = 0 'set the new weightage for stock here
         Dim index As Integer = dg.Rows.Add()
         Dim row As DataGridViewRow = dg.Rows(index)
         st.Row = row
@@ -400,6 +405,12 @@ Public Class frmPortfolioEntry
                     Return
                 End If
 
+                If shares < 0 Then
+                    MsgBox("Value cannot be less than 0", MsgBoxStyle.Critical, "Invalid Shares")
+                    e.Cancel = True
+                    Return
+                End If
+
                 Try
                     If (shares = st.Shares) Then Return
                     RecalculateShares(st, shares)
@@ -460,20 +471,24 @@ Public Class frmPortfolioEntry
     End Sub
 
     Private Sub btnLoadImage_Click(sender As Object, e As EventArgs) Handles btnLoadImage.Click
-        Dim ofd As New OpenFileDialog
-        ofd.Filter = "Image Files (*.bmp;*.jpg;*.jpeg,*.png)|*.BMP;*.JPG;*.JPEG;*.PNG"
+        Using ofd As New OpenFileDialog
+            ofd.Filter = "Image Files (*.bmp;*.jpg;*.jpeg,*.png)|*.BMP;*.JPG;*.JPEG;*.PNG"
 
-        If (ofd.ShowDialog <> DialogResult.OK) Then Exit Sub
+            If (ofd.ShowDialog <> DialogResult.OK) Then Exit Sub
 
-        Try
-            Dim img As Image = Image.FromFile(ofd.FileName)
-            pbImage.Image = img
-        Catch ex As Exception
-            MsgBox(ex.Message)
-        End Try
+            Try
+                Dim img As Image = Image.FromFile(ofd.FileName)
+                If pbImage.Image IsNot Nothing Then pbImage.Image.Dispose()
+                pbImage.Image = img
+            Catch ex As Exception
+                MsgBox(ex.Message)
+            End Try
+        End Using
     End Sub
 
     Private Sub btnDeleteImage_Click(sender As Object, e As EventArgs) Handles btnDeleteImage.Click
+        ' The image is released, so its file is no longer held open.
+        If pbImage.Image IsNot Nothing Then pbImage.Image.Dispose()
         pbImage.Image = Nothing
     End Sub
 End Class

@@ -81,6 +81,22 @@ Public Class PortfolioEntryTests
         Assert.IsTrue(refused("-"c), "a minus only leads")
         box.Text = "1.5"
         Assert.IsTrue(refused("."c), "one decimal point")
+
+        Dim pressed As Integer = 0
+        AddHandler box.KeyPress, Sub() pressed += 1
+        refused("7"c)
+        Assert.AreEqual(1, pressed, "the form's own KeyPress handlers run")
+        Dim culture As Globalization.CultureInfo = Threading.Thread.CurrentThread.CurrentCulture
+        Try
+            Threading.Thread.CurrentThread.CurrentCulture = New Globalization.CultureInfo("de-DE")
+            Assert.AreEqual(1.5F, box.GetSingle, "the point is the decimal point in any culture")
+        Finally
+            Threading.Thread.CurrentThread.CurrentCulture = culture
+        End Try
+        box.ClearCutText = ""
+        Assert.AreEqual(Color.Gray, box.ForeColor)
+        box.ClearCutText = "12"
+        Assert.AreEqual(SystemColors.ControlText, box.ForeColor, "a value set in code is no placeholder")
     End Sub
 
     <Test>
@@ -107,6 +123,7 @@ Public Class PortfolioEntryTests
         Assert.AreEqual({99.0F, 1.0F}, {Weight(0), Weight(1)})
         Assert.AreEqual({282, 1}, {f.dg.Rows(0).Cells(4).Value, f.dg.Rows(1).Cells(4).Value})
         Assert.AreEqual("Rs. 185149", f.lblMinInvestmentAmount.Text)
+        Assert.AreEqual(100, CSng(f.dg.Rows(0).Cells(5).Value) + CSng(f.dg.Rows(1).Cells(5).Value), 0.001, "the share weightages of the whole shares")
 
         AddStock("INFY")
         f.cmbScrip.SelectedIndex = -1
@@ -186,6 +203,20 @@ Public Class PortfolioEntryTests
         Assert.AreEqual(2, f.dg.Rows.Count)
         Assert.AreEqual("TATA CONSULTANCY SERVICES LIMITED", f.dg.Rows(0).Cells(0).Value)
         Assert.AreEqual({99.0F, 1.0F}, {Weight(0), Weight(1)})
+    End Sub
+
+    <Test>
+    Public Sub AStockAddedWhenNoneCanGiveAPointStartsAtZero()
+        GoToComponents()
+        AddStock("INFY")
+        AddStock("HDFC")
+        Assert.IsNull(TypeInto(1, 2, "50"))
+        f.dg.CurrentCell = f.dg.Rows(1).Cells(0)
+        f.btnDelete.PerformClick()
+        AddStock("TCS")
+        Assert.IsNull(TypeInto(1, 2, "98"))
+        AddStock("HDFC")
+        Assert.AreEqual({2.0F, 98.0F, 0.0F}, {Weight(0), Weight(1), Weight(2)})
     End Sub
 
     <Test>

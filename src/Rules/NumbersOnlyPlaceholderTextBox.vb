@@ -19,6 +19,7 @@ Namespace Rules
             End Get
             Set(ByVal value As String)
                 Me.Text = value
+                Me.ForeColor = SystemColors.ControlText
                 Me.RestorePlaceHolder()
             End Set
         End Property
@@ -102,8 +103,6 @@ Namespace Rules
         End Function
 
         Protected Overrides Sub OnKeyPress(e As KeyPressEventArgs)
-            ' MyBase.OnKeyPress is never called, so KeyPress handlers attached to this box are not
-            ' raised.
             If Not IsAllowable(e.KeyChar) Then
                 e.Handled = True
                 'Strictly, not necessary.  so I may prevent resetting of caret on keypress.
@@ -113,6 +112,7 @@ Namespace Rules
                 ' presses a key.  Setting e.Handled = true makes come the first
                 'cause of throwing out unwanted key presses.
             End If
+            MyBase.OnKeyPress(e)
         End Sub
 
         'Note that these getters will return zero if Text represents
@@ -120,8 +120,9 @@ Namespace Rules
         Public ReadOnly Property GetSingle As Single
             Get
                 Dim f As Single = 0
-                ' TryParse leaves 0 when parsing fails, so placeholder text or "abc" returns 0.
-                Single.TryParse(Text, f)
+                ' TryParse leaves 0 when parsing fails, so placeholder text or "abc" returns 0. The
+                ' box takes "." as its decimal point, whatever the culture.
+                Single.TryParse(Text, Globalization.NumberStyles.Float Or Globalization.NumberStyles.AllowThousands, Globalization.CultureInfo.InvariantCulture, f)
                 Return f
             End Get
         End Property
