@@ -113,20 +113,22 @@ Public Class ParameterEdit
         _node = mNode
         _parent = mParent
         _lbl = mLbl
-        ' The combo is a drop-down list, so only a symbol already among its items is selected.
-        If cmbProperty.Items.Contains(mNode.Variable.Symbol) Then
-            cmbProperty.Text = mNode.Variable.Symbol
-        End If
         Dim _var As Rules.RulesFlowLayoutPanel.Variable = mNode.Variable.Clone
         pnlParameter.SetVariable(_var)
+        ' A boolean node offers only the boolean symbols, any other node the ordinary ones.
+        cmbProperty.Items.Clear()
         If _var.IsBoolean Then
             rdNumeric.Visible = False
             txtNumeric.Visible = False
-            cmbProperty.Items.Clear()
             cmbProperty.Items.AddRange(_notations.BooleanSymbols)
         Else
             rdNumeric.Visible = True
             txtNumeric.Visible = True
+            cmbProperty.Items.AddRange(_notations.SymbolsWithoutBoolean)
+        End If
+        ' The combo is a drop-down list, so only a symbol already among its items is selected.
+        If cmbProperty.Items.Contains(mNode.Variable.Symbol) Then
+            cmbProperty.Text = mNode.Variable.Symbol
         End If
         _isInit = False
     End Sub

@@ -32,8 +32,6 @@ Public Class frmExpressionBuilder
         builder.fp.Draw()
         builder.ResetAll()
         Me.Height = 360
-        AddHandler builder.Finished, AddressOf builder_Finished
-        AddHandler builder.Cancelled, AddressOf builder_Cancelled
     End Sub
 
     ''' <summary>

@@ -31,6 +31,16 @@ Public Class ExpressionBuilderTests
         b.btnOperatorAdd.PerformClick()
     End Sub
 
+    Private Sub OpenBracket()
+        b.rdOpenBracket.Checked = True
+        b.btnPropertyAdd.PerformClick()
+    End Sub
+
+    Private Sub CloseBracket()
+        b.rdCloseBracket.Checked = True
+        b.btnOperatorAdd.PerformClick()
+    End Sub
+
     Private Function Nodes() As String
         Return String.Join(" ", b.fp.Nodes.Select(Function(n) n.Text))
     End Function
@@ -54,22 +64,50 @@ Public Class ExpressionBuilderTests
         Symbol("High")
     End Sub
 
+    ''' <summary>
+    ''' ( Close Plus Open ) Multiply High
+    ''' </summary>
+    Private Sub BuildBracketedTerms()
+        OpenBracket()
+        Symbol("Close")
+        Operator_("Plus")
+        Symbol("Open")
+        CloseBracket()
+        Operator_("Multiply")
+        Symbol("High")
+    End Sub
+
     <Test>
     Public Sub BuildsAnExpressionWithBrackets()
-        b.rdOpenBracket.Checked = True
-        b.btnPropertyAdd.PerformClick()
+        OpenBracket()
         Symbol("Close")
         Operator_("Plus")
         Symbol("Open")
         Assert.IsFalse(b.btnFinish.Visible, "a bracket is open")
-        b.rdCloseBracket.Checked = True
-        b.btnOperatorAdd.PerformClick()
+        CloseBracket()
         Operator_("Multiply")
         b.rdNumeric.Checked = True
         b.txtNumeric.Text = "2"
         b.btnPropertyAdd.PerformClick()
         Assert.AreEqual("( Close Plus Open ) Multiply 2", Nodes())
         Assert.IsTrue(b.btnFinish.Visible)
+        Assert.AreEqual("(", b.fp.Nodes(0).Variable.Text, "the bracket keeps its own Variable")
+    End Sub
+
+    Private Function Panels(ByVal c As Control) As List(Of SelectablePanel)
+        Return c.Controls.OfType(Of SelectablePanel).ToList
+    End Function
+
+    <Test>
+    Public Sub ClickingElsewhereDeselectsABracketAndTheBracketsInIt()
+        OpenBracket()
+        BuildBracketedTerms()
+        Dim outer As SelectablePanel = Panels(b.fp).Single
+        Dim inner As SelectablePanel = Panels(outer).Single
+        Raise(outer, "OnClick", EventArgs.Empty)
+        Assert.AreEqual(SystemColors.GradientInactiveCaption, outer.BackColor)
+        Raise(ButtonOf("High"), "OnClick", EventArgs.Empty)
+        Assert.AreEqual({b.fp.BackColor, b.fp.BackColor}, {outer.BackColor, inner.BackColor})
     End Sub
 
     <Test>
@@ -89,6 +127,22 @@ Public Class ExpressionBuilderTests
         edit.btnReplace.PerformClick()
         Assert.IsFalse(popup.Visible)
         Assert.AreEqual("Close Plus Low of Asset Multiply High", Nodes())
+    End Sub
+
+    <Test>
+    Public Sub TheCueOffersBooleansOnlyForABooleanNode()
+        form.Dispose()
+        Dim radar As Notations = NotationsFactory.GetNotations(NotationsFactory.Intent.Radar)
+        form = New frmExpressionBuilder(radar.Parse("IsFuture"), radar)
+        form.Show()
+        b = form.builder
+        Dim edit As ParameterEdit = CType(Field(b.fp, "_parameterEdit"), ParameterEdit)
+        Raise(ButtonOf("Is Future"), "OnHitBoxClicked", New Object() {})
+        Assert.AreEqual(radar.BooleanSymbols, edit.cmbProperty.Items.Cast(Of String).ToArray)
+        b.btnTrash.PerformClick()
+        Symbol("Close")
+        Raise(ButtonOf("Close"), "OnHitBoxClicked", New Object() {})
+        Assert.AreEqual(radar.SymbolsWithoutBoolean, edit.cmbProperty.Items.Cast(Of String).ToArray)
     End Sub
 
     <Test>
@@ -122,5 +176,14 @@ Public Class ExpressionBuilderTests
         Assert.AreEqual("Open Multiply Close Plus High", Nodes())
         dropOn("Open", ButtonOf("High"), 60)
         Assert.AreEqual("Close Plus High Multiply Open", Nodes())
+    End Sub
+
+    <Test>
+    Public Sub ADropInAGapOfABracketLandsOnTheNodeBelow()
+        BuildBracketedTerms()
+        Dim close As SelectableButton = ButtonOf("Close")
+        Dim p As Point = close.PointToScreen(New Point(0, close.Height + 2))
+        Raise(b.fp, "OnDragDrop", New DragEventArgs(New DataObject(ButtonOf("High")), 0, p.X, p.Y, DragDropEffects.Move, DragDropEffects.Move))
+        Assert.AreEqual("( Close Multiply High Plus Open )", Nodes())
     End Sub
 End Class

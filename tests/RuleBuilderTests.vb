@@ -105,6 +105,7 @@ Public Class RuleBuilderTests
         OpenBracket()
         OpenBracket()
         Symbol("Close")
+        Assert.AreEqual({"(", "("}, b.fp.Nodes.Take(2).Select(Function(n) n.Variable.Text).ToArray, "each bracket keeps its own Variable")
         Operator_("Plus")
         Symbol("Open")
         Assert.AreEqual("Close Bracket "")""   [2 Unclosed]", b.lblCloseBracket.Text)
@@ -172,12 +173,14 @@ Public Class RuleBuilderTests
                          Dim p As Point = b.fp.PointToScreen(target)
                          Raise(b.fp, "OnDragDrop", New DragEventArgs(New DataObject(moving), 0, p.X, p.Y, DragDropEffects.Move, DragDropEffects.Move))
                      End Sub
+        Dim before As List(Of SelectablePanel) = Conditions()
         Dim last As SelectablePanel = Conditions()(2)
         dropOn(Conditions()(0), New Point(0, last.Top + last.Height \ 2))
         Assert.AreEqual("( Volume >= 100 ) or ( Future.Close > 5 ) and ( Open < 3 ) ", Interpreted())
         last = Conditions()(2)
         dropOn(Conditions()(0), New Point(0, last.Bottom + 40))
         Assert.AreEqual("( Future.Close > 5 ) and ( Open < 3 ) or ( Volume >= 100 ) ", Interpreted())
+        Assert.IsTrue(before.All(Function(p) p.IsDisposed), "the controls of an earlier drawing are freed")
     End Sub
 
     <Test>

@@ -17,6 +17,8 @@ Public Class RulesTests
         Assert.AreEqual({"Close", "Greater than or Equals", "5", "AND", "(", "Volume", "Not Equal to", "3", ")", "OR", "Open", "Less than or Equals", "High"}, nodes.Select(Function(n) n.Text).ToArray)
         Dim fp As RulesFlowLayoutPanel = Panel("Close>=5 and(Volume<>3)or Open<=High")
         Assert.AreEqual("( Close >= 5 ) and ( Volume <> 3 ) or ( Open <= High ) ", radar.Interpret(fp.Formulae))
+        fp = Panel("(Close + Open) * (High - Low) > 5")
+        Assert.AreEqual("( ( ( Close + Open ) * ( High - Low ) ) > 5 ) ", radar.Interpret(fp.Formulae), "two bracketed groups keep their brackets")
     End Sub
 
     <Test>

@@ -127,7 +127,10 @@ Public Class ExpressionBuilder
         Dim mVariable = pnlParameter.Variable
         fp.Add(pnlParameter.ToString, mVariable)
         If Not mVariable Is Nothing AndAlso mVariable.IsOpenBracket Then
+            ' The "(" node keeps its Variable, and the next operand is built in a new one.
+            pnlParameter.Variable = New RulesFlowLayoutPanel.Variable(btnPropertyAdd, fp.MyNotations)
             rdSymbol.Checked = True
+            pnlParameter.Clear()
 
         Else
             HidePropertyPanel()

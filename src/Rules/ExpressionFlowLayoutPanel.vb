@@ -31,7 +31,7 @@ Namespace Rules
 
         Public Overrides Sub Draw()
             _initDrawing = True
-            Me.Controls.Clear()
+            Me.ClearControls()
             DeleteInoperatives()
             ' DrawExpression returns the panel that the next node draws into, so the target
             ' container can change from one node to the next.
@@ -225,7 +225,7 @@ Namespace Rules
                 ' A point in a gap between children hits nothing, so the check is retried 10
                 ' pixels lower.
                 Dim pnt As Point = New Point(p.X, p.Y + 10)
-                ctrlDroppedUpon = Me.GetChildAtPoint(pnt)
+                ctrlDroppedUpon = pnl.GetChildAtPoint(pnt)
             End If
 
             If TypeOf ctrlDroppedUpon Is SelectablePanel Then

@@ -142,7 +142,10 @@ Public Class RuleBuilder
             ' An open bracket still needs an operand after it, so the property panel stays up and
             ' finish state is not re-evaluated.
             If v.IsOpenBracket Then ' ends with open bracket
+                ' The "(" node keeps its Variable, and the next operand is built in a new one.
+                pnlParameter.Variable = New RulesFlowLayoutPanel.Variable(btnPropertyAdd, fp.MyNotations)
                 rdSymbol.Checked = True
+                pnlParameter.Clear()
                 Return
             ElseIf v.IsBoolean Then
                 cmbOperator.Items.AddRange(fp.MyNotations.LogicalOperators)
@@ -353,7 +356,7 @@ Public Class RuleBuilder
         Try
             MsgBox(fp.MyNotations.Interpret(fp.Formulae))
         Catch ex As Exception
-
+            MsgBox(ex.Message)
         End Try
     End Sub
 
@@ -365,7 +368,7 @@ Public Class RuleBuilder
             Dim nodes As List(Of RulesFlowLayoutPanel.Node) = fp.MyNotations.Parse(res)
             fp.SetNodes(nodes)
         Catch ex As Exception
-
+            MsgBox(ex.Message)
         End Try
     End Sub
 End Class

@@ -19,6 +19,7 @@ Public Class RulesFlowLayoutPanel
     ''' </summary>
     Protected Shared _longestText As Integer = 30
     Protected _initDrawing As Boolean = False
+    Private _cleared As New List(Of Control)
 
 #End Region
 
@@ -355,7 +356,7 @@ Public Class RulesFlowLayoutPanel
         If sn.SuperNodeType <> RulesFlowLayoutPanel.Operant.OperantTypeEnum.None Then Exit Sub
 
         Dim builder As New frmExpressionBuilder(sn.Nodes, Me.MyNotations)
-        If builder.ShowDialog <> DialogResult.OK Then Exit Sub
+        If builder.ShowDialog <> DialogResult.OK Then builder.Dispose() : Exit Sub
         ' The index is read before removal. A run's nodes sit next to each other in _nodes, so
         ' inserting at that index puts the new nodes where the old run began.
         Dim insertPoint As Integer = Me._nodes.Count
@@ -367,6 +368,7 @@ Public Class RulesFlowLayoutPanel
             Me._nodes.Remove(nde)
         Next
         Me._nodes.InsertRange(insertPoint, builder.builder.fp.Nodes)
+        builder.Dispose()
         Me.Draw()
         Me.OnUpdated()
     End Sub
@@ -378,8 +380,24 @@ Public Class RulesFlowLayoutPanel
         Me._nodes.Clear()
         Me._supers.Clear()
         Me._formulae.Clear()
-        Me.Controls.Clear()
+        Me.ClearControls()
         Me.OnUpdated()
+    End Sub
+
+    ''' <summary>
+    ''' Removes the drawn controls. They are disposed, freeing their window handles, at the next
+    ''' clearing or with the panel, because the control whose click or drag led here may still be
+    ''' busy with it.
+    ''' </summary>
+    Protected Sub ClearControls()
+        _cleared.ForEach(Sub(c) c.Dispose())
+        _cleared = Me.Controls.Cast(Of Control).ToList
+        Me.Controls.Clear()
+    End Sub
+
+    Protected Overrides Sub Dispose(ByVal disposing As Boolean)
+        If disposing Then _cleared.ForEach(Sub(c) c.Dispose())
+        MyBase.Dispose(disposing)
     End Sub
 
     ''' <summary>
@@ -474,7 +492,7 @@ Public Class RulesFlowLayoutPanel
         Me.DeleteInoperatives()
         Me.CreateSupers()
         Me.CreateFormulae()
-        Me.Controls.Clear()
+        Me.ClearControls()
         For c As Integer = 0 To Me._formulae.Count - 1
             Me._formulae(c).Draw(Me)
         Next

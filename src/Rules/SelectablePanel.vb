@@ -53,23 +53,23 @@ Namespace Rules
         End Property
 
         ''' <summary>
-        ''' Every direct selectable child is deselected first, whichever way this panel goes, and
-        ''' nested panels repeat this for their own children. Deselecting reads Parent.BackColor, so
-        ''' the panel must already have a parent.
+        ''' The panel takes its new colour first, then every direct selectable child is deselected,
+        ''' whichever way this panel goes, and nested panels repeat this for their own children.
+        ''' Deselecting reads Parent.BackColor, so the panel must already have a parent.
         ''' </summary>
         Public Sub SetSelection(ByVal misSelected As Boolean)
-
-            For Each c As Object In Controls
-                If TypeOf c Is SelectableButton Then CType(c, SelectableButton).SetSelection(False)
-                If TypeOf c Is SelectablePanel Then CType(c, SelectablePanel).SetSelection(False)
-                If TypeOf c Is SelectableComboBox Then CType(c, SelectableComboBox).SetSelected(False)
-            Next
 
             If misSelected Then
                 BackColor = SystemColors.GradientInactiveCaption
             Else
                 BackColor = Parent.BackColor
             End If
+
+            For Each c As Object In Controls
+                If TypeOf c Is SelectableButton Then CType(c, SelectableButton).SetSelection(False)
+                If TypeOf c Is SelectablePanel Then CType(c, SelectablePanel).SetSelection(False)
+                If TypeOf c Is SelectableComboBox Then CType(c, SelectableComboBox).SetSelected(False)
+            Next
 
             _isSelected = misSelected
 
