@@ -213,7 +213,6 @@ Public Class frmPortfolioEntry
                     mic = st
                 End If
             End If
-            totalAmount += st.Amount
         Next
 
         shareToAmountFactor = 1        'scale factor
@@ -222,7 +221,6 @@ Public Class frmPortfolioEntry
         End If
 
         ' The share weightages are taken against the value of the whole shares, so they sum to 100.
-        totalAmount = 0
         For Each st As Stock In _constituents.Values
             totalAmount += CInt(st.TempShares * shareToAmountFactor) * st.Price
         Next
