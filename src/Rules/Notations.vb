@@ -189,10 +189,10 @@ Namespace Rules
         ''' </summary>
         Private Function calcComboWidth(ByVal mItems As String()) As Integer
             Dim mWidth As Integer = 0
-            Dim mdd As New ComboBox
+            Dim cmb As New ComboBox
             Dim w As Integer
             For Each item As String In mItems
-                w = TextRenderer.MeasureText(item, mdd.Font).Width
+                w = TextRenderer.MeasureText(item, cmb.Font).Width
                 If w > mWidth Then mWidth = w
             Next
             mWidth += SystemInformation.VerticalScrollBarWidth + 10
@@ -207,22 +207,21 @@ Namespace Rules
         ''' throw KeyNotFoundException.
         ''' </summary>
         Public Function Interpret(ByVal mFormulae As List(Of RulesFlowLayoutPanel.Formula)) As String
-            Dim lcond As String = ""
             Dim sb As New Text.StringBuilder
 
             For i As Integer = 0 To mFormulae.Count - 1
-                Dim rcf As RulesFlowLayoutPanel.Formula = mFormulae(i)
-                If rcf.Logical IsNot Nothing Then
-                    InterpretInto(rcf.Logical, sb)
+                Dim fml As RulesFlowLayoutPanel.Formula = mFormulae(i)
+                If fml.Logical IsNot Nothing Then
+                    InterpretInto(fml.Logical, sb)
                 Else
                     sb.Append("( ")
-                    InterpretInto(rcf.Variables1, sb)
+                    InterpretInto(fml.Variables1, sb)
                     ' The comparison and the right side may be absent, which gives "( Close ) ".
-                    If rcf.Comparison IsNot Nothing Then
-                        InterpretInto(rcf.Comparison, sb)
+                    If fml.Comparison IsNot Nothing Then
+                        InterpretInto(fml.Comparison, sb)
                     End If
-                    If rcf.Variables2 IsNot Nothing Then
-                        InterpretInto(rcf.Variables2, sb)
+                    If fml.Variables2 IsNot Nothing Then
+                        InterpretInto(fml.Variables2, sb)
                     End If
                     sb.Append(") ")
                 End If
@@ -338,8 +337,6 @@ Namespace Rules
                 End If
             Next
             If mCurToken <> "" Then mInfix.Add(mCurToken)
-
-            Dim mResult As New List(Of Integer)
 
             ' Rejoins split two-character comparisons: "a<=b" becomes "a", "<=", "", "b", and "a <
             ' = b" joins the same way. The second slot is blanked, not removed, so indices stay

@@ -65,8 +65,8 @@ Namespace Rules
         ''' text.
         ''' </summary>
         Private Shared Function GetComparison() As Map
-            Dim mLogical As New Map
-            With mLogical
+            Dim mComparison As New Map
+            With mComparison
                 .Add(">", "Greater than")
                 .Add(">=", "Greater than or Equals")
                 .Add("<", "Less than")
@@ -74,7 +74,7 @@ Namespace Rules
                 .Add("=", "Equal to")
                 .Add("<>", "Not Equal to")
             End With
-            Return mLogical
+            Return mComparison
         End Function
 
         ''' <summary>
@@ -83,21 +83,20 @@ Namespace Rules
         ''' the token.
         ''' </summary>
         Private Shared Function GetSansInstr() As Map
-            Dim _mLogical As New Map
+            Dim mSansInstr As New Map
 
-            With _mLogical
+            With mSansInstr
                 .Add("totalseconds", "Total Seconds")
             End With
 
-            Return _mLogical
+            Return mSansInstr
         End Function
 
         ''' <summary>
         ''' Always empty, so IsUnary is false for every text in the Radar notations.
         ''' </summary>
         Private Shared Function GetUnaries() As Map
-            Dim mLogical As New Map
-            Return mLogical
+            Return New Map
         End Function
 
         ''' <summary>
