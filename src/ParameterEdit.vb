@@ -60,7 +60,7 @@ Public Class ParameterEdit
         ' With no symbol or value chosen, Replace leaves the pop-up open and the node unchanged.
         If _var.Symbol = "" Then Exit Sub
         _popup.Hide()
-        _node.ResetVariant(_var)
+        _node.ResetVariable(_var)
         _parent.Draw()
         _parent.SetSelected(_node, True)
         ' Runs after the node is updated so the next opening starts with an empty panel in symbol

@@ -35,10 +35,10 @@ Namespace Rules
             DeleteInoperatives()
             ' DrawExpression returns the panel that the next node draws into, so the target
             ' container can change from one node to the next.
-            Dim fml As FlowLayoutPanel = Me
+            Dim pnl As FlowLayoutPanel = Me
             For i As Integer = 0 To _nodes.Count - 1
                 Dim nd As Node = _nodes(i)
-                fml = nd.DrawExpression(fml, Me)
+                pnl = nd.DrawExpression(pnl, Me)
             Next i
             ' Scrolls to the bottom so the last item stays in view.
             Me.AutoScrollPosition = New Point(0, Me.DisplayRectangle.Height)
@@ -85,13 +85,13 @@ Namespace Rules
 
         Protected Overrides Sub ItemDropDownRequest(ByVal sender As Object, ByVal e As System.EventArgs)
             If Not TypeOf sender Is SelectableButton Then Exit Sub
-            Dim mfb As SelectableButton = sender
-            If Not TypeOf mfb.Tag Is Node Then Exit Sub
-            Dim nd As Node = mfb.Tag
+            Dim btn As SelectableButton = sender
+            If Not TypeOf btn.Tag Is Node Then Exit Sub
+            Dim nd As Node = btn.Tag
             ' Only nodes that carry a Variable get the parameter popup.
             If nd.Variable Is Nothing Then Exit Sub
-            _parameterEdit.SetValues(nd, Me, mfb)
-            _pePopup.Show(mfb)
+            _parameterEdit.SetValues(nd, Me, btn)
+            _pePopup.Show(btn)
         End Sub
 
         ''' <summary>
@@ -183,17 +183,17 @@ Namespace Rules
         ''' follows. Otherwise the operator goes first, so an operator separates the old last node
         ''' from the moved one. For example, [A,+,B] with A dragged to the end gives [B,+,A].
         ''' </summary>
-        Private Sub DragNodeOverToEnd(ByVal fmlMoving As Node, ByVal fmlSuffix As Node, ByVal fmlPrefix As Node)
+        Private Sub DragNodeOverToEnd(ByVal ndMoving As Node, ByVal ndSuffix As Node, ByVal ndPrefix As Node)
             If _nodes.Count = 0 Then Exit Sub
             Dim ndLast As Node = _nodes(_nodes.Count - 1)
             If ndLast.IsMathOperator Then
                 Dim lst As List(Of Node) = New List(Of Node)
-                lst.Add(fmlMoving)
-                If Not fmlSuffix Is Nothing Then
-                    lst.Add(fmlSuffix)
+                lst.Add(ndMoving)
+                If Not ndSuffix Is Nothing Then
+                    lst.Add(ndSuffix)
                 End If
-                If Not fmlPrefix Is Nothing Then
-                    lst.Add(fmlPrefix)
+                If Not ndPrefix Is Nothing Then
+                    lst.Add(ndPrefix)
                 End If
                 For Each nd As Node In lst
                     _nodes.Remove(nd)
@@ -201,13 +201,13 @@ Namespace Rules
                 _nodes.AddRange(lst)
             Else
                 Dim lst As List(Of Node) = New List(Of Node)
-                If Not fmlSuffix Is Nothing Then
-                    lst.Add(fmlSuffix)
+                If Not ndSuffix Is Nothing Then
+                    lst.Add(ndSuffix)
                 End If
-                If Not fmlPrefix Is Nothing Then
-                    lst.Add(fmlPrefix)
+                If Not ndPrefix Is Nothing Then
+                    lst.Add(ndPrefix)
                 End If
-                lst.Add(fmlMoving)
+                lst.Add(ndMoving)
                 For Each nd As Node In lst
                     _nodes.Remove(nd)
                 Next
@@ -224,8 +224,7 @@ Namespace Rules
             If ctrlDroppedUpon Is Nothing Then
                 ' A point in a gap between children hits nothing, so the check is retried 10
                 ' pixels lower.
-                Dim pnt As Point = New Point(p.X, p.Y + 10)
-                ctrlDroppedUpon = pnl.GetChildAtPoint(pnt)
+                ctrlDroppedUpon = pnl.GetChildAtPoint(New Point(p.X, p.Y + 10))
             End If
 
             If TypeOf ctrlDroppedUpon Is SelectablePanel Then
@@ -239,13 +238,13 @@ Namespace Rules
 
         Protected Overrides Sub OnDragDrop(ByVal drgevent As System.Windows.Forms.DragEventArgs)
             MyBase.OnDragDrop(drgevent)
-            Dim mfb As SelectableButton = drgevent.Data.GetData(GetType(SelectableButton))
-            If mfb Is Nothing Then Exit Sub
-            mfb.DisposeDragCursor()
+            Dim btn As SelectableButton = drgevent.Data.GetData(GetType(SelectableButton))
+            If btn Is Nothing Then Exit Sub
+            btn.DisposeDragCursor()
             ' Only drags that started in this layout are handled.
-            If Not RulesFlowLayoutPanel.GetParentLayout(mfb) Is Me Then Exit Sub
-            If Not TypeOf mfb.Tag Is Node Then Exit Sub
-            Dim ndMoving As Node = mfb.Tag
+            If Not RulesFlowLayoutPanel.GetParentLayout(btn) Is Me Then Exit Sub
+            If Not TypeOf btn.Tag Is Node Then Exit Sub
+            Dim ndMoving As Node = btn.Tag
 
             ' X is fixed to the centre, so the hit depends only on the vertical position. VB "/"
             ' yields a Double, so a width of 517 gives 258.5, which rounds to 258.
@@ -254,8 +253,7 @@ Namespace Rules
             pnt = New Point(centreX, pnt.Y)
             Dim ctrlDroppedUpon As Control = Me.GetChildAtPoint(pnt)
             If ctrlDroppedUpon Is Nothing Then
-                Dim pnt2 As Point = New Point(pnt.X, pnt.Y + 10)
-                ctrlDroppedUpon = Me.GetChildAtPoint(pnt2)
+                ctrlDroppedUpon = Me.GetChildAtPoint(New Point(pnt.X, pnt.Y + 10))
             End If
 
             If TypeOf ctrlDroppedUpon Is SelectablePanel Then
@@ -264,7 +262,7 @@ Namespace Rules
             End If
 
             If TypeOf ctrlDroppedUpon Is SelectableButton Then
-                If mfb Is ctrlDroppedUpon Then Exit Sub
+                If btn Is ctrlDroppedUpon Then Exit Sub
             End If
 
             Dim ndSuffix As Node = GetSuffixNodeFor(ndMoving)
@@ -298,10 +296,10 @@ Namespace Rules
             If Not TypeOf lbl.Tag Is Node Then Return False
             Dim nd As Node = lbl.Tag
             If Not _nodes.Contains(nd) Then Return False
-            Dim wasSelected As Boolean = False
+            Dim wasLast As Boolean = False
             Dim ix As Integer = _nodes.IndexOf(nd)
             ' The return value tells whether the deleted node was the last one.
-            If ix = _nodes.Count - 1 Then wasSelected = True
+            If ix = _nodes.Count - 1 Then wasLast = True
 
             'Remove any neighbouring Math Operator
             Dim ndSuffix As Node = GetSuffixNodeFor(nd)
@@ -326,7 +324,7 @@ Namespace Rules
             End If
 
             Draw()
-            Return wasSelected
+            Return wasLast
         End Function
 
         Public Overrides Sub DeleteLabelRequested(ByVal sender As Object, ByVal e As System.EventArgs)

@@ -782,7 +782,7 @@ Public Class RulesFlowLayoutPanel
     ''' buttons and combo boxes get marked; the first match is returned and, when asked, scrolled
     ''' to.
     ''' </summary>
-    Public Function SetSelected(ByVal tag As Object, scrolto As Boolean) As Control
+    Public Function SetSelected(ByVal tag As Object, scrollTo As Boolean) As Control
         If tag Is Nothing Then Return Nothing
         For Each ctrl As Control In Me.GetAllControls(Me)
             Dim found_it As Boolean = False
@@ -805,7 +805,7 @@ Public Class RulesFlowLayoutPanel
                 ElseIf TypeOf ctrl Is SelectableComboBox Then
                     CType(ctrl, SelectableComboBox).SetSelected(True)
                 End If
-                If scrolto Then Me.ScrollControlIntoView(ctrl)
+                If scrollTo Then Me.ScrollControlIntoView(ctrl)
                 Return ctrl
             End If
         Next
@@ -1021,7 +1021,7 @@ Public Class RulesFlowLayoutPanel
         ''' The text is copied now, so later changes to the variable's instruments don't reach the
         ''' node's text.
         ''' </summary>
-        Public Sub ResetVariant(ByVal mVar As RulesFlowLayoutPanel.Variable)
+        Public Sub ResetVariable(ByVal mVar As RulesFlowLayoutPanel.Variable)
             Me._text = mVar.Text
             Me._variable = mVar
             Me._operant = Nothing
@@ -1108,7 +1108,7 @@ Public Class RulesFlowLayoutPanel
                     Else
                         wDif = (pnl.Width - nwBtn.Width - SystemInformation.VerticalScrollBarWidth) / 2
                     End If
-                    nwBtn.Margin = New Windows.Forms.Padding(wDif, 5, wDif, 5)
+                    nwBtn.Margin = New Windows.Forms.Padding(wDif, RulesFlowLayoutPanel.VerticalMargin, wDif, RulesFlowLayoutPanel.VerticalMargin)
                     If TypeOf (pnl) Is SelectablePanel Then
                         CType(pnl, SelectablePanel).SetHeight(nwBtn.Bottom)
                     End If
@@ -1258,7 +1258,7 @@ Public Class RulesFlowLayoutPanel
             btn.ActionCue = SelectableButton.ActionCueType.Edit Or SelectableButton.ActionCueType.CueOnlyOnMouseEnter
             pnl.Controls.Add(btn)
             Dim wDif As Integer = (pnl.Width - btn.Width) / 2
-            btn.Margin = New Windows.Forms.Padding(wDif, 5, wDif, 5)
+            btn.Margin = New Windows.Forms.Padding(wDif, RulesFlowLayoutPanel.VerticalMargin, wDif, RulesFlowLayoutPanel.VerticalMargin)
             pnl.Height = btn.Bottom + 5
         End Sub
 
