@@ -20,13 +20,10 @@ Public Class frmExpressionBuilder
         Me.New()
         builder.SetNotations(mNotations)
         Me.StartPosition = FormStartPosition.CenterParent
-        ' The builder gets a new list built from the Clone results, so adding, removing or
-        ' reordering nodes never changes mNodes.
-        Dim l As List(Of RulesFlowLayoutPanel.Node) = New List(Of RulesFlowLayoutPanel.Node)
+        ' The builder gets clones, so adding, removing or reordering nodes never changes mNodes.
         For Each nd As RulesFlowLayoutPanel.Node In mNodes
-            l.Add(nd.Clone)
+            builder.fp.Nodes.Add(nd.Clone)
         Next
-        builder.fp.Nodes.AddRange(l)
         builder.btnCancel.Visible = True
         builder.btnCancel.Enabled = True
         builder.fp.Draw()
@@ -39,7 +36,7 @@ Public Class frmExpressionBuilder
     ''' the Finish button is visible.
     ''' </summary>
     Protected Overrides Function ProcessCmdKey(ByRef msg As System.Windows.Forms.Message, ByVal keyData As System.Windows.Forms.Keys) As Boolean
-        If keyData = Keys.Escape OrElse keyData = Keys.Escape Then
+        If keyData = Keys.Escape Then
             builder_Cancelled(Me, System.EventArgs.Empty)
             Return True
         ElseIf keyData = Keys.Enter AndAlso builder.btnFinish.Visible Then

@@ -21,7 +21,7 @@ Public Class ExpressionBuilder
         ' The designer parks the operator panel off-screen, so it is moved here and centred over
         ' the property panel. With widths 242 and 236 the offset is 3, giving X = 10 + 3 = 13 and
         ' the same top as the property panel.
-        Dim mOffsetX = CInt(((pnlProperty.Width - pnlOperaror.Width) / 2))
+        Dim mOffsetX = CInt((pnlProperty.Width - pnlOperaror.Width) / 2)
         pnlOperaror.Location = New Point(pnlProperty.Location.X + mOffsetX, pnlProperty.Location.Y)
 
         pnlOperaror.Visible = False
@@ -85,10 +85,10 @@ Public Class ExpressionBuilder
     ''' Unclosed]".
     ''' </summary>
     Private Sub ResetCloseBrackets()
-        Dim mInt = fp.NoOfOpenBrackets
-        If mInt > 0 Then
+        Dim nobs = fp.NoOfOpenBrackets
+        If nobs > 0 Then
             rdCloseBracket.Visible = True
-            lblCloseBracket.Text = String.Format("Close Bracket "")""   [{0} Unclosed]", mInt.ToString)
+            lblCloseBracket.Text = String.Format("Close Bracket "")""   [{0} Unclosed]", nobs.ToString)
             lblCloseBracket.Visible = True
         Else
             rdCloseBracket.Visible = False
@@ -161,9 +161,7 @@ Public Class ExpressionBuilder
                 Exit Sub
             End If
 
-            Dim mstring = cmbOperator.Text
-
-            fp.Add(mstring, Nothing)
+            fp.Add(cmbOperator.Text, Nothing)
             HideOperatorPanel()
         End If
 

@@ -24,7 +24,7 @@ Partial Class RuleBuilder
     <System.Diagnostics.DebuggerStepThrough()> _
     Private Sub InitializeComponent()
         Me.components = New System.ComponentModel.Container()
-        Dim c1 As New Notations()
+        Dim notations1 As New Notations()
         Me.btnFinish = New System.Windows.Forms.Button()
         Me.lblTriggerRule = New System.Windows.Forms.Label()
         Me.pnlProperty = New System.Windows.Forms.Panel()
@@ -341,7 +341,7 @@ Partial Class RuleBuilder
         Me.fp.BorderStyle = System.Windows.Forms.BorderStyle.Fixed3D
         Me.fp.FlowDirection = System.Windows.Forms.FlowDirection.TopDown
         Me.fp.Location = New System.Drawing.Point(265, 39)
-        Me.fp.MyNotations = c1
+        Me.fp.MyNotations = notations1
         Me.fp.Name = "fp"
         Me.fp.Size = New System.Drawing.Size(250, 369)
         Me.fp.TabIndex = 21

@@ -1,4 +1,3 @@
-Imports garreRen.Rules
 Namespace Rules
 Public Class RuleBuilder
     ''' <summary>
@@ -194,8 +193,7 @@ Public Class RuleBuilder
             Return
         Else
             If cmbOperator.SelectedIndex = -1 Then Return
-            Dim _operator As String = cmbOperator.Text
-            fp.Add(_operator, Nothing)
+            fp.Add(cmbOperator.Text, Nothing)
         End If
         HideOperatorPanel()
     End Sub

@@ -1,5 +1,3 @@
-Imports garreRen.Rules
-
 Namespace Rules
     ''' <summary>
     ''' Changes made for ver. 1.0.0.4: class is now based on FlowLayoutPanel and not just Panel.
@@ -57,9 +55,9 @@ Namespace Rules
         ''' whichever way this panel goes, and nested panels repeat this for their own children.
         ''' Deselecting reads Parent.BackColor, so the panel must already have a parent.
         ''' </summary>
-        Public Sub SetSelection(ByVal misSelected As Boolean)
+        Public Sub SetSelection(ByVal mIsSelected As Boolean)
 
-            If misSelected Then
+            If mIsSelected Then
                 BackColor = SystemColors.GradientInactiveCaption
             Else
                 BackColor = Parent.BackColor
@@ -71,7 +69,7 @@ Namespace Rules
                 If TypeOf c Is SelectableComboBox Then CType(c, SelectableComboBox).SetSelected(False)
             Next
 
-            _isSelected = misSelected
+            _isSelected = mIsSelected
 
         End Sub
 
