@@ -353,10 +353,10 @@ Partial Public Class DataGridViewCircleCell
         Try
             ' The background is the grid's selection colour when the whole row is selected,
             ' otherwise its default back colour.
-            Dim foreColor As Color = If(Me.OwningRow.Selected, Me.DataGridView.DefaultCellStyle.SelectionBackColor, Me.DataGridView.DefaultCellStyle.BackColor)
+            Dim backColor As Color = If(Me.OwningRow.Selected, Me.DataGridView.DefaultCellStyle.SelectionBackColor, Me.DataGridView.DefaultCellStyle.BackColor)
 
             ' Let's be sure to repaint a clean background
-            Dim objBackgroundBrush As New SolidBrush(foreColor)
+            Dim objBackgroundBrush As New SolidBrush(backColor)
             graphics.SmoothingMode = SmoothingMode.HighQuality
             graphics.FillRectangle(objBackgroundBrush, clipBounds)
             objBackgroundBrush.Dispose()
@@ -429,7 +429,7 @@ Partial Public Class DataGridViewCircleCell
 
     End Function
 
-    Private Function Darken(ByVal _objColor As Color, ByVal _intPercent As Integer) As Color
+    Private Function Darken(ByVal _objColor As Color, ByVal _intAlpha As Integer) As Color
         Dim red As Integer = _objColor.R
 
         Dim green As Integer = _objColor.G
@@ -438,7 +438,7 @@ Partial Public Class DataGridViewCircleCell
 
         ' Keeps the RGB and uses the second argument as alpha, so 0 is fully transparent. Alpha
         ' values outside 0 to 255 throw.
-        Return Color.FromArgb(_intPercent, Math.Min(red, 255), Math.Min(green, 255), Math.Min(blue, 255))
+        Return Color.FromArgb(_intAlpha, Math.Min(red, 255), Math.Min(green, 255), Math.Min(blue, 255))
 
     End Function
 
@@ -552,11 +552,11 @@ Partial Public Class DataGridViewCircleCell
     ''' Each value goes through its property setter, so each one triggers its own redraw before the
     ''' final one.
     ''' </summary>
-    Public Sub SetCircleAppearance(ByVal numberSpoke__1 As Integer, ByVal spokeThickness__2 As Integer, ByVal innerCircleRadius__3 As Integer, ByVal outerCircleRadius__4 As Integer)
-        Me.NumberSpoke = numberSpoke__1
-        Me.SpokeThickness = spokeThickness__2
-        Me.InnerCircleRadius = innerCircleRadius__3
-        Me.OuterCircleRadius = outerCircleRadius__4
+    Public Sub SetCircleAppearance(ByVal numberSpoke As Integer, ByVal spokeThickness As Integer, ByVal innerCircleRadius As Integer, ByVal outerCircleRadius As Integer)
+        Me.NumberSpoke = numberSpoke
+        Me.SpokeThickness = spokeThickness
+        Me.InnerCircleRadius = innerCircleRadius
+        Me.OuterCircleRadius = outerCircleRadius
         Invalidate()
     End Sub
 

@@ -13,8 +13,8 @@ Public Class frmPortfolioEntry
         Public Shares As Integer = 0
         Public Row As DataGridViewRow = Nothing
         Public IsLocked As Boolean = False   'whether weightage is locked or not
-        Public TempShares As Single          'used by RelaculateAllShares function
-        Public Amount As Single              'used by RelaculateAllShares function
+        Public TempShares As Single          'used by RecalculateAllShares function
+        Public Amount As Single              'used by RecalculateAllShares function
         Public ShareWeightage As Single      'used by RecalculateAllShares function
     End Class
 
@@ -170,7 +170,7 @@ Public Class frmPortfolioEntry
     ''' one.
     ''' </summary>
     Private Sub RecalculateAllShares()
-        Dim mic As Stock
+        Dim scaleStock As Stock
         Dim shareToAmountFactor As Single
 
         ' 200 is above any valid weight and means no stock was found.
@@ -194,30 +194,30 @@ Public Class frmPortfolioEntry
         minShareStock.Shares = 1                          'no of shares of minShareStock = 1
         minShareStock.TempShares = 1                      'maintain temp value of shares to show fractional shares also
 
-        mic = Nothing
+        scaleStock = Nothing
         Dim totalAmount As Single = 0
 
         For Each st As Stock In _constituents.Values
             ' Worked example: anchor A has weight 20 and price 100, so its amount is 100. B has
             ' weight 40 and price 1000, so its amount is 200 and its TempShares is 0.2. B becomes
-            ' mic and the factor is 5, giving A 5 shares and B 1.
+            ' scaleStock and the factor is 5, giving A 5 shares and B 1.
             st.Amount = st.Weightage * minShareStock.Amount / minShareStock.Weightage        'total amount for this stock
             st.TempShares = st.Amount / st.Price                                             'total temp shares for this stock
 
             'This step is to find a stock which will determine the scale factor
             'eg if a stock has no of shares = 0.5 then this stock will require shareToAmountFactor = 2 
             If (st.TempShares < 1) AndAlso (st.TempShares > 0) Then
-                If (mic Is Nothing) Then
-                    mic = st
-                ElseIf (st.TempShares < mic.TempShares) Then
-                    mic = st
+                If (scaleStock Is Nothing) Then
+                    scaleStock = st
+                ElseIf (st.TempShares < scaleStock.TempShares) Then
+                    scaleStock = st
                 End If
             End If
         Next
 
         shareToAmountFactor = 1        'scale factor
-        If (mic IsNot Nothing) Then
-            shareToAmountFactor = 1 / mic.TempShares
+        If (scaleStock IsNot Nothing) Then
+            shareToAmountFactor = 1 / scaleStock.TempShares
         End If
 
         ' The share weightages are taken against the value of the whole shares, so they sum to 100.
