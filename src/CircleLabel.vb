@@ -1,5 +1,3 @@
-Imports Cell = garreRen.DataGridViewCircleCell
-
 ''' <summary>
 ''' A label that shows a state as the circle of spokes that DataGridViewCircleCell paints, centred
 ''' in its client area. While Active, a Windows Forms timer turns it every RotationSpeed
@@ -28,13 +26,13 @@ Public Class CircleLabel
 
     Private WithEvents aTimer As New Timer With {.Interval = 100}
     Private m_ProgressValue As Integer
-    Private m_NumberOfSpoke As Integer = Cell.DefaultNumberOfSpoke
-    Private m_SpokeThickness As Integer = Cell.DefaultSpokeThickness
-    Private m_InnerCircleRadius As Integer = Cell.DefaultInnerCircleRadius
-    Private m_OuterCircleRadius As Integer = Cell.DefaultOuterCircleRadius
+    Private m_NumberOfSpoke As Integer = DataGridViewCircleCell.DefaultNumberOfSpoke
+    Private m_SpokeThickness As Integer = DataGridViewCircleCell.DefaultSpokeThickness
+    Private m_InnerCircleRadius As Integer = DataGridViewCircleCell.DefaultInnerCircleRadius
+    Private m_OuterCircleRadius As Integer = DataGridViewCircleCell.DefaultOuterCircleRadius
     Private m_Color As Color = Color.DarkGray
     Private m_Colors() As Color
-    Private m_Angles() As Double = Cell.GetSpokesAngles(Cell.DefaultNumberOfSpoke)
+    Private m_Angles() As Double = DataGridViewCircleCell.GetSpokesAngles(DataGridViewCircleCell.DefaultNumberOfSpoke)
     Private m_StylePreset As StylePresets
     Private m_IsFlashing As Boolean = False
     Private m_FlashOn As Boolean = False
@@ -56,8 +54,8 @@ Public Class CircleLabel
         Set(ByVal value As CircleState)
             _innerValue = value
             m_IsFlashing = value = CircleState.FlashFail
-            m_InnerCircleRadius = Cell.DefaultInnerCircleRadius
-            m_OuterCircleRadius = Cell.DefaultOuterCircleRadius + If(m_IsFlashing, 1, 0)
+            m_InnerCircleRadius = DataGridViewCircleCell.DefaultInnerCircleRadius
+            m_OuterCircleRadius = DataGridViewCircleCell.DefaultOuterCircleRadius + If(m_IsFlashing, 1, 0)
             Select Case value
                 Case CircleState.Active
                     Color = Color.Green
@@ -89,7 +87,7 @@ Public Class CircleLabel
     ''' </summary>
     Public Property OuterCircleRadius() As Integer
         Get
-            If m_OuterCircleRadius = 0 Then m_OuterCircleRadius = Cell.DefaultOuterCircleRadius
+            If m_OuterCircleRadius = 0 Then m_OuterCircleRadius = DataGridViewCircleCell.DefaultOuterCircleRadius
             Return m_OuterCircleRadius
         End Get
         Set(ByVal value As Integer)
@@ -100,7 +98,7 @@ Public Class CircleLabel
 
     Public Property InnerCircleRadius() As Integer
         Get
-            If m_InnerCircleRadius = 0 Then m_InnerCircleRadius = Cell.DefaultInnerCircleRadius
+            If m_InnerCircleRadius = 0 Then m_InnerCircleRadius = DataGridViewCircleCell.DefaultInnerCircleRadius
             Return m_InnerCircleRadius
         End Get
         Set(ByVal value As Integer)
@@ -111,14 +109,14 @@ Public Class CircleLabel
 
     Public Property NumberSpoke() As Integer
         Get
-            If m_NumberOfSpoke = 0 Then m_NumberOfSpoke = Cell.DefaultNumberOfSpoke
+            If m_NumberOfSpoke = 0 Then m_NumberOfSpoke = DataGridViewCircleCell.DefaultNumberOfSpoke
             Return m_NumberOfSpoke
         End Get
         Set(ByVal value As Integer)
             If m_NumberOfSpoke <> value AndAlso m_NumberOfSpoke > 0 Then
                 m_NumberOfSpoke = value
                 GenerateColorsPallet()
-                m_Angles = Cell.GetSpokesAngles(NumberSpoke)
+                m_Angles = DataGridViewCircleCell.GetSpokesAngles(NumberSpoke)
                 Invalidate()
             End If
         End Set
@@ -139,7 +137,7 @@ Public Class CircleLabel
 
     Public Property SpokeThickness() As Integer
         Get
-            If m_SpokeThickness <= 0 Then m_SpokeThickness = Cell.DefaultSpokeThickness
+            If m_SpokeThickness <= 0 Then m_SpokeThickness = DataGridViewCircleCell.DefaultSpokeThickness
             Return m_SpokeThickness
         End Get
         Set(ByVal value As Integer)
@@ -168,13 +166,13 @@ Public Class CircleLabel
             m_StylePreset = value
             Select Case value
                 Case StylePresets.MacOSX
-                    SetCircleAppearance(Cell.MacOSXNumberOfSpoke, Cell.MacOSXSpokeThickness, Cell.MacOSXInnerCircleRadius, Cell.MacOSXOuterCircleRadius)
+                    SetCircleAppearance(DataGridViewCircleCell.MacOSXNumberOfSpoke, DataGridViewCircleCell.MacOSXSpokeThickness, DataGridViewCircleCell.MacOSXInnerCircleRadius, DataGridViewCircleCell.MacOSXOuterCircleRadius)
                 Case StylePresets.Firefox
-                    SetCircleAppearance(Cell.FireFoxNumberOfSpoke, Cell.FireFoxSpokeThickness, Cell.FireFoxInnerCircleRadius, Cell.FireFoxOuterCircleRadius)
+                    SetCircleAppearance(DataGridViewCircleCell.FireFoxNumberOfSpoke, DataGridViewCircleCell.FireFoxSpokeThickness, DataGridViewCircleCell.FireFoxInnerCircleRadius, DataGridViewCircleCell.FireFoxOuterCircleRadius)
                 Case StylePresets.IE7
-                    SetCircleAppearance(Cell.IE7NumberOfSpoke, Cell.IE7SpokeThickness, Cell.IE7InnerCircleRadius, Cell.IE7OuterCircleRadius)
+                    SetCircleAppearance(DataGridViewCircleCell.IE7NumberOfSpoke, DataGridViewCircleCell.IE7SpokeThickness, DataGridViewCircleCell.IE7InnerCircleRadius, DataGridViewCircleCell.IE7OuterCircleRadius)
                 Case StylePresets.Custom
-                    SetCircleAppearance(Cell.DefaultNumberOfSpoke, Cell.DefaultSpokeThickness, Cell.DefaultInnerCircleRadius, Cell.DefaultOuterCircleRadius)
+                    SetCircleAppearance(DataGridViewCircleCell.DefaultNumberOfSpoke, DataGridViewCircleCell.DefaultSpokeThickness, DataGridViewCircleCell.DefaultInnerCircleRadius, DataGridViewCircleCell.DefaultOuterCircleRadius)
             End Select
         End Set
     End Property
@@ -220,7 +218,7 @@ Public Class CircleLabel
         ' Colour 0 goes on spoke m_ProgressValue, colour 1 on the next one, wrapping past the last.
         For i As Integer = 0 To m_NumberOfSpoke - 1
             Dim angle As Double = m_Angles((m_ProgressValue + i) Mod m_NumberOfSpoke)
-            Cell.DrawLine(e.Graphics, Cell.GetCoordinate(centre, m_InnerCircleRadius, angle), Cell.GetCoordinate(centre, m_OuterCircleRadius, angle), m_Colors(i), m_SpokeThickness)
+            DataGridViewCircleCell.DrawLine(e.Graphics, DataGridViewCircleCell.GetCoordinate(centre, m_InnerCircleRadius, angle), DataGridViewCircleCell.GetCoordinate(centre, m_OuterCircleRadius, angle), m_Colors(i), m_SpokeThickness)
         Next
     End Sub
 End Class

@@ -1,5 +1,3 @@
-Imports System.Drawing.Drawing2D
-
 Public Enum WizardPageStyle
     Standard
 End Enum
@@ -122,7 +120,7 @@ Public Class WizardPage
     Public Property WelcomeGlyphSize As Integer
     Public Property WelcomeStripColor1 As Color
     Public Property WelcomeStripColor2 As Color
-    Public Property WelcomeStripMode As LinearGradientMode
+    Public Property WelcomeStripMode As Drawing2D.LinearGradientMode
     Public Property WelcomeStripWidth As Integer
 
     Protected Overrides Sub OnPaint(ByVal e As PaintEventArgs)

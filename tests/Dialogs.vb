@@ -1,5 +1,3 @@
-Imports System.Reflection
-
 ''' <summary>
 ''' Answers the dialogs that the code under test opens: a timer finds the open dialog form, reads
 ''' or fills it and closes it. The field names are those of Mono's Windows Forms.

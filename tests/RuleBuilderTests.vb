@@ -1,5 +1,3 @@
-Imports RuleBuilderExample
-
 ''' <summary>
 ''' The rule builder as the example hosts it: panels, context menu, conditions, trash and the
 ''' expression editor that a double-click opens.
