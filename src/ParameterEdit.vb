@@ -37,10 +37,10 @@ Public Class ParameterEdit
     Private Sub cmbProperty_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmbProperty.SelectedIndexChanged
         If _isInit Then Exit Sub
         If cmbProperty.SelectedIndex = -1 Then Exit Sub
-        Dim _var As Rules.RulesFlowLayoutPanel.Variable = pnlParameter.Variable
-        If _var Is Nothing Then Exit Sub
-        _var.SetText(cmbProperty.Text)
-        If _var.HasInstrument Then
+        Dim v As Rules.RulesFlowLayoutPanel.Variable = pnlParameter.Variable
+        If v Is Nothing Then Exit Sub
+        v.SetText(cmbProperty.Text)
+        If v.HasInstrument Then
             pnlParameter.OverWriteInstrument(cmbProperty.Text)
         Else
             pnlParameter.OverWriteNonInstrument(cmbProperty.Text)
@@ -55,12 +55,12 @@ Public Class ParameterEdit
     End Sub
 
     Private Sub btnReplace_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnReplace.Click
-        Dim _var As Rules.RulesFlowLayoutPanel.Variable = pnlParameter.Variable
-        If _var Is Nothing Then Exit Sub
+        Dim v As Rules.RulesFlowLayoutPanel.Variable = pnlParameter.Variable
+        If v Is Nothing Then Exit Sub
         ' With no symbol or value chosen, Replace leaves the pop-up open and the node unchanged.
-        If _var.Symbol = "" Then Exit Sub
+        If v.Symbol = "" Then Exit Sub
         _popup.Hide()
-        _node.ResetVariable(_var)
+        _node.ResetVariable(v)
         _parent.Draw()
         _parent.SetSelected(_node, True)
         ' Runs after the node is updated so the next opening starts with an empty panel in symbol
@@ -69,8 +69,8 @@ Public Class ParameterEdit
     End Sub
 
     Private Sub rdNumeric_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles rdNumeric.CheckedChanged
-        Dim _var As Rules.RulesFlowLayoutPanel.Variable = pnlParameter.Variable
-        If _var Is Nothing Then Exit Sub
+        Dim v As Rules.RulesFlowLayoutPanel.Variable = pnlParameter.Variable
+        If v Is Nothing Then Exit Sub
         If rdNumeric.Checked Then
             cmbProperty.Enabled = False
             ' Index -1 makes cmbProperty_SelectedIndexChanged return without touching the
@@ -79,7 +79,7 @@ Public Class ParameterEdit
             txtNumeric.Enabled = True
             ' Writes the numeric text at once so switching modes replaces any symbol already shown
             ' in the panel.
-            _var.SetText(txtNumeric.ClearCutText)
+            v.SetText(txtNumeric.ClearCutText)
             pnlParameter.OverWriteNonInstrument(txtNumeric.ClearCutText)
             txtNumeric.Focus()
         Else
@@ -100,9 +100,9 @@ Public Class ParameterEdit
     End Sub
 
     Private Sub txtNumeric_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtNumeric.TextChanged
-        Dim _var As Rules.RulesFlowLayoutPanel.Variable = pnlParameter.Variable
-        If _var Is Nothing Then Exit Sub
-        _var.SetText(txtNumeric.ClearCutText)
+        Dim v As Rules.RulesFlowLayoutPanel.Variable = pnlParameter.Variable
+        If v Is Nothing Then Exit Sub
+        v.SetText(txtNumeric.ClearCutText)
         pnlParameter.OverWriteNonInstrument(txtNumeric.ClearCutText)
     End Sub
 
@@ -113,11 +113,11 @@ Public Class ParameterEdit
         _node = mNode
         _parent = mParent
         _lbl = mLbl
-        Dim _var As Rules.RulesFlowLayoutPanel.Variable = mNode.Variable.Clone
-        pnlParameter.SetVariable(_var)
+        Dim v As Rules.RulesFlowLayoutPanel.Variable = mNode.Variable.Clone
+        pnlParameter.SetVariable(v)
         ' A boolean node offers only the boolean symbols, any other node the ordinary ones.
         cmbProperty.Items.Clear()
-        If _var.IsBoolean Then
+        If v.IsBoolean Then
             rdNumeric.Visible = False
             txtNumeric.Visible = False
             cmbProperty.Items.AddRange(_notations.BooleanSymbols)

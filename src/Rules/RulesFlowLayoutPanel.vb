@@ -1047,19 +1047,19 @@ Public Class RulesFlowLayoutPanel
         ''' </summary>
         Public Function DrawExpression(ByVal pnl As FlowLayoutPanel, ByVal mTopParent As RulesFlowLayoutPanel) As FlowLayoutPanel
             If Me.IsOpenBracket Then
-                Dim _pnl As New SelectablePanel
-                AddHandler _pnl.Click, AddressOf mTopParent.PanelClicked
-                _pnl.Tag = Me
-                _pnl.FlowDirection = Windows.Forms.FlowDirection.TopDown
-                _pnl.WrapContents = False
+                Dim nested As New SelectablePanel
+                AddHandler nested.Click, AddressOf mTopParent.PanelClicked
+                nested.Tag = Me
+                nested.FlowDirection = Windows.Forms.FlowDirection.TopDown
+                nested.WrapContents = False
                 If pnl Is mTopParent Then
-                    _pnl.Size = New System.Drawing.Size(pnl.Size.Width - 10 - SystemInformation.VerticalScrollBarWidth, 10)
+                    nested.Size = New System.Drawing.Size(pnl.Size.Width - 10 - SystemInformation.VerticalScrollBarWidth, 10)
                 Else
-                    _pnl.Size = New System.Drawing.Size(pnl.Size.Width - 8, 10)
+                    nested.Size = New System.Drawing.Size(pnl.Size.Width - 8, 10)
                 End If
-                _pnl.BorderStyle = BorderStyle.FixedSingle
-                pnl.Controls.Add(_pnl)
-                Return _pnl
+                nested.BorderStyle = BorderStyle.FixedSingle
+                pnl.Controls.Add(nested)
+                Return nested
             ElseIf Me.IsCloseBracket Then
                 Dim parent As Control = pnl.Parent
                 If TypeOf (parent) Is FlowLayoutPanel Then
