@@ -222,16 +222,14 @@ Public Class frmPortfolioEntry
 
         ' The share weightages are taken against the value of the whole shares, so they sum to 100.
         For Each st As Stock In _constituents.Values
-            totalAmount += CInt(st.TempShares * shareToAmountFactor) * st.Price
+            st.TempShares *= shareToAmountFactor
+            st.Shares = CInt(st.TempShares)
+            totalAmount += st.Shares * st.Price
         Next
 
         For Each st As Stock In _constituents.Values
-            st.TempShares *= shareToAmountFactor
-
-            ' ShareWeightage comes from these rounded counts, so it shows the weight the whole
+            ' ShareWeightage comes from the rounded counts, so it shows the weight the whole
             ' shares actually give.
-            st.Shares = CInt(st.TempShares)
-
             If (totalAmount = 0) Then
                 st.ShareWeightage = 0
             Else
