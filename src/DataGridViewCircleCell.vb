@@ -356,10 +356,10 @@ Partial Public Class DataGridViewCircleCell
             Dim backColor As Color = If(Me.OwningRow.Selected, Me.DataGridView.DefaultCellStyle.SelectionBackColor, Me.DataGridView.DefaultCellStyle.BackColor)
 
             ' Let's be sure to repaint a clean background
-            Dim objBackgroundBrush As New SolidBrush(backColor)
             graphics.SmoothingMode = SmoothingMode.HighQuality
-            graphics.FillRectangle(objBackgroundBrush, clipBounds)
-            objBackgroundBrush.Dispose()
+            Using objBackgroundBrush As New SolidBrush(backColor)
+                graphics.FillRectangle(objBackgroundBrush, clipBounds)
+            End Using
             ' Let's draw spokes which are inside the clipBounds
             ' sets the relative position of the spoke
 

@@ -355,20 +355,20 @@ Public Class RulesFlowLayoutPanel
         Dim sn As RulesFlowLayoutPanel.SuperNode = CType(btn.Tag, RulesFlowLayoutPanel.SuperNode)
         If sn.SuperNodeType <> RulesFlowLayoutPanel.Operant.OperantTypeEnum.None Then Exit Sub
 
-        Dim builder As New frmExpressionBuilder(sn.Nodes, Me.MyNotations)
-        If builder.ShowDialog <> DialogResult.OK Then builder.Dispose() : Exit Sub
-        ' The index is read before removal. A run's nodes sit next to each other in _nodes, so
-        ' inserting at that index puts the new nodes where the old run began.
-        Dim insertPoint As Integer = Me._nodes.Count
-        If sn.Nodes.Count > 0 Then
-            Dim idx As Integer = Me._nodes.IndexOf(sn.Nodes(0))
-            If idx >= 0 Then insertPoint = idx
-        End If
-        For Each nde As RulesFlowLayoutPanel.Node In sn.Nodes
-            Me._nodes.Remove(nde)
-        Next
-        Me._nodes.InsertRange(insertPoint, builder.builder.fp.Nodes)
-        builder.Dispose()
+        Using builder As New frmExpressionBuilder(sn.Nodes, Me.MyNotations)
+            If builder.ShowDialog <> DialogResult.OK Then Exit Sub
+            ' The index is read before removal. A run's nodes sit next to each other in _nodes, so
+            ' inserting at that index puts the new nodes where the old run began.
+            Dim insertPoint As Integer = Me._nodes.Count
+            If sn.Nodes.Count > 0 Then
+                Dim idx As Integer = Me._nodes.IndexOf(sn.Nodes(0))
+                If idx >= 0 Then insertPoint = idx
+            End If
+            For Each nde As RulesFlowLayoutPanel.Node In sn.Nodes
+                Me._nodes.Remove(nde)
+            Next
+            Me._nodes.InsertRange(insertPoint, builder.builder.fp.Nodes)
+        End Using
         Me.Draw()
         Me.OnUpdated()
     End Sub
